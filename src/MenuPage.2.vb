@@ -196,6 +196,7 @@ Partial Public Class MenuPage
 
             ' A False result means errors were found. The label then points the user to the
             ' Form24Errors folder, and no success message is shown.
+            GridColumnLists("return_main") = {lstrtypDisplay_dt, lstrlenDisplay_dt, lstrMstDisplay_dt, lbln_isnullable_Display_dt}
             If Not (ReturnForm24.Validate.ChkMainForm(dt, lstrtypDisplay_dt, lstrlenDisplay_dt, lstrMstDisplay_dt, lbln_isnullable_Display_dt, "return_main", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString())) Then
                 lblerr.Text = "Error Found.Please refer to error file at " & Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\Form24Errors"
                 lblerr.ForeColor = Color.Red

@@ -112,6 +112,7 @@ Partial Public Class MenuPage
 
             ' False sends the user to Form24Errors and leaves the link enabled. True reports the
             ' XML folder and disables the link.
+            GridColumnLists("vat_nonvat_purchase_sale_detail") = {vColDatatypes, vColLengths, vErrMsg, vColName}
             If CheckValues(dt, vColDatatypes, vColLengths, vErrMsg, vColName, "vat_nonvat_purchase_sale_detail", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) = False Then
                 lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\Form24Errors"
                 lblerr.ForeColor = Color.Red
@@ -241,6 +242,7 @@ Partial Public Class MenuPage
             If dt.Rows.Count = 0 Then
                 LinkLabel8.Text = "No Data Found.."
             Else
+                GridColumnLists("vat_bank_detail") = {vColDatatypes, vColLengths, vErrMsg, vColName}
                 If Not CheckValues(dt, vColDatatypes, vColLengths, vErrMsg, vColName, "vat_bank_detail", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) Then
                     lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\Form24Errors"
                     lblerr.ForeColor = Color.Red
@@ -383,6 +385,7 @@ Partial Public Class MenuPage
                 LinkLabel3.Text = "No Data Found.."
             Else
 
+                GridColumnLists("Form24AnnxA") = {vColDatatypes, vColLengths, vErrMsg, vColName}
                 If Not CheckValues(dt, vColDatatypes, vColLengths, vErrMsg, vColName, "Form24AnnxA", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) Then
                     lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\Form24Errors"
                     lblerr.ForeColor = Color.Red
@@ -544,6 +547,7 @@ Partial Public Class MenuPage
                 LinkLabel9.Text = "No Data Found.."
             Else
 
+                GridColumnLists("Form24AnnxA1") = {vColDatatypes, vColLengths, vErrMsg, vColName}
                 If Not CheckValues(dt, vColDatatypes, vColLengths, vErrMsg, vColName, "Form24AnnxA1", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) Then
                     lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\Form24Errors"
                     lblerr.ForeColor = Color.Red

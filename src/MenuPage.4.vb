@@ -147,6 +147,7 @@ Partial Public Class MenuPage
             ' The directory passed here is the workbook's folder, the same one the three folders
             ' were created under. Form24AnnxA2 is what separates this sheet's output from the
             ' other sheets'.
+            GridColumnLists("Form24AnnxA2") = {DataTypeArray, LengthArray, ColnameArray, ErrorNames}
             If Not ReturnForm24.Validate.CheckValues(dt, DataTypeArray, LengthArray, ColnameArray, ErrorNames, "Form24AnnxA2", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) Then
                 lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\Form24Errors"
                 lblerr.ForeColor = Color.Red
@@ -297,6 +298,7 @@ Partial Public Class MenuPage
             LinkLabel11.Text = "No Data Found.."
             Exit Sub
         End If
+        GridColumnLists("Form24AnnxB") = {DataTypeArray, LengthArray, ColnameArray, ErrorNames}
         If Not ReturnForm24.Validate.CheckValues(dt, DataTypeArray, LengthArray, ColnameArray, ErrorNames, "Form24AnnxB", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) Then
             lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\Form24Errors"
             lblerr.ForeColor = Color.Red
@@ -460,6 +462,7 @@ Partial Public Class MenuPage
                 LinkLabel12.Text = "No Data Found.."
                 Exit Sub
             End If
+            GridColumnLists("Form24AnnxB1") = {DataTypeArray, LengthArray, ColnameArray, ErrorNames}
             If Not ReturnForm24.Validate.CheckValues(dt, DataTypeArray, LengthArray, ColnameArray, ErrorNames, "Form24AnnxB1", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) Then
                 lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\Form24Errors"
                 lblerr.ForeColor = Color.Red
@@ -584,6 +587,7 @@ Partial Public Class MenuPage
                 LinkLabel14.Text = "No Data Found.."
                 Exit Sub
             End If
+            GridColumnLists("Form24CommAgent") = {DataTypeArray, LengthArray, ColnameArray, ErrorNames}
             If Not ReturnForm24.Validate.CheckValues(dt, DataTypeArray, LengthArray, ColnameArray, ErrorNames, "Form24CommAgent", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) Then
                 lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\Form24Errors"
                 lblerr.ForeColor = Color.Red

@@ -119,6 +119,7 @@ Partial Public Class MenuPage
                 ' CheckValues returns True when every row passes. "Form24TaxS" is also the key
                 ' that LinkLabel6_LinkClicked passes to GridData.LoadDatagrid for this sheet, so
                 ' keep the two spellings in step.
+                GridColumnLists("Form24TaxS") = {Lstvarchar, Lstlength, lstheader, LstDatavalue}
                 If Not CheckValues(dt, Lstvarchar, Lstlength, lstheader, LstDatavalue, "Form24TaxS", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) = True Then
                     lblerr.Text = "Error Found.Please refer to error file at " + Path.GetDirectoryName(OpenFileDialog1.FileName).ToString + "\Form24Errors"
                     lblerr.ForeColor = Color.Red
@@ -244,6 +245,7 @@ Partial Public Class MenuPage
             Else
                 ' "Form24TaxP" matches the key that LinkLabel7_LinkClicked passes to the grid for
                 ' this sheet.
+                GridColumnLists("Form24TaxP") = {Lstvarchar, Lstlength, lstheader, LstDatavalue}
                 If Not CheckValues(dt, Lstvarchar, Lstlength, lstheader, LstDatavalue, "Form24TaxP", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) = True Then
                     lblerr.Text = "Error Found.Please refer to error file at " + Path.GetDirectoryName(OpenFileDialog1.FileName).ToString + "\Form24Errors"
                     lblerr.ForeColor = Color.Red
@@ -413,6 +415,7 @@ Partial Public Class MenuPage
                 LinkLabel13.Text = "No Data Found.."
                 Exit Sub
             Else
+                GridColumnLists("Form24AnnxC") = {Lstvarchar, Lstlength, lstheader, LstDatavalue}
                 If Not CheckValues(dt, Lstvarchar, Lstlength, lstheader, LstDatavalue, "Form24AnnxC", Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) = True Then
                     lblerr.Text = "Error Found.Please refer to error file at " + Path.GetDirectoryName(OpenFileDialog1.FileName).ToString + "\Form24Errors"
                     lblerr.ForeColor = Color.Red

@@ -126,12 +126,12 @@ Partial Public Class MenuPage
         Return blnReturn
 
     End Function
-    Private Sub MenuPage_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub MenuPage_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Closing this form ends the whole application, including any other open forms.
         Application.Exit()
     End Sub
    
-    Private Sub MenuPage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuPage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             LinkLabel4.Enabled = False
             LinkLabel5.Enabled = False

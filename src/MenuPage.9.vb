@@ -173,6 +173,7 @@ Partial Public Class MenuPage
 
             ' The "Form24AnnxD" key names this annexure's output. It must match the key given to
             ' GridData.LoadDatagrid in LinkLabel15_LinkClicked.
+            GridColumnLists("Form24AnnxD") = {FldType, FldLen, FldName, FldxmlTag}
             If ReturnForm24.Validate.CheckValues(dt, FldType, FldLen, FldName, FldxmlTag, "Form24AnnxD", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) = False Then
                 lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\" & "Form24Errors"
                 lblerr.ForeColor = System.Drawing.Color.Red
@@ -383,6 +384,7 @@ Partial Public Class MenuPage
 
             ' The "Form24AnnxE" key must match the key used by LinkLabel17_LinkClicked when it
             ' opens the grid.
+            GridColumnLists("Form24AnnxE") = {FldType, FldLen, FldName, FldxmlTag}
             If ReturnForm24.Validate.CheckValues(dt, FldType, FldLen, FldName, FldxmlTag, "Form24AnnxE", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) = False Then
                 lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\" & "Form24Errors"
                 lblerr.ForeColor = System.Drawing.Color.Red
@@ -541,6 +543,7 @@ Partial Public Class MenuPage
 
             ' The "Form24AnnxF" key must match the key used by LinkLabel19_LinkClicked when it
             ' opens the grid.
+            GridColumnLists("Form24AnnxF") = {FldType, FldLen, FldName, FldxmlTag}
             If ReturnForm24.Validate.CheckValues(dt, FldType, FldLen, FldName, FldxmlTag, "Form24AnnxF", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString) = False Then
                 lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString & "\" & "Form24Errors"
                 lblerr.ForeColor = System.Drawing.Color.Red

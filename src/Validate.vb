@@ -74,6 +74,11 @@ Module Validate
     Public ColErrVatNonVat As New ArrayList()
     Public ColErrBankDtl As New ArrayList()
     ''' <summary>
+    ''' The type, length, name and tag lists each sheet was last checked with, by root tag, so that
+    ''' GridData checks the corrected rows by the same rules.
+    ''' </summary>
+    Public GridColumnLists As New Dictionary(Of String, ArrayList())
+    ''' <summary>
     ''' Must be loaded before any CommCode column is checked. ChkCommCode reads table 0, column 0,
     ''' and throws if the table is missing.
     ''' </summary>

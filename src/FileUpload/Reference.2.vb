@@ -7,69 +7,13 @@ Imports System.Xml.Serialization
 
 Namespace Fileupload
     
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Web.Services.WebServiceBindingAttribute(Name:="UploadXmlFileSoap", [Namespace]:="http://tempuri.org/")>  _
-    Public Class UploadXmlFile
-        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+    Partial Public Class UploadXmlFile
         
         Private GetTinInfoOperationCompleted As System.Threading.SendOrPostCallback
         
         Private UploadEReturnFileOperationCompleted As System.Threading.SendOrPostCallback
         
         Private UploadRemXmlFileOperationCompleted As System.Threading.SendOrPostCallback
-        
-        Private useDefaultCredentialsSetExplicitly As Boolean
-        
-        '''<remarks/>
-        Public Sub New()
-            MyBase.New
-            ' This assignment goes through the shadowed setter. MyBase.Url is still empty here, so
-            ' the local check on the old address is false and credentials are not changed.
-            Me.Url = Global.ReturnForm24.My.MySettings.Default.ReturnForm24_Fileupload_UploadXmlFile
-            ' A local service gets default credentials but is flagged as not explicit, so a later
-            ' move to a remote Url can undo them. Any other address is flagged explicit, so the
-            ' Url setter never touches credentials.
-            If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
-                Me.UseDefaultCredentials = true
-                Me.useDefaultCredentialsSetExplicitly = false
-            Else
-                Me.useDefaultCredentialsSetExplicitly = true
-            End If
-        End Sub
-        
-        Public Shadows Property Url() As String
-            Get
-                Return MyBase.Url
-            End Get
-            Set
-                ' Default credentials are turned off only when all three hold: the old address is
-                ' a local high-port service, the caller never set UseDefaultCredentials, and the
-                ' new address is not local. The current Windows identity then stops going to a
-                ' remote host, while a caller's own choice is left alone.
-                If (((Me.IsLocalFileSystemWebService(MyBase.Url) = true)  _
-                            AndAlso (Me.useDefaultCredentialsSetExplicitly = false))  _
-                            AndAlso (Me.IsLocalFileSystemWebService(value) = false)) Then
-                    ' This writes MyBase directly so the change is not recorded as the caller's
-                    ' choice.
-                    MyBase.UseDefaultCredentials = false
-                End If
-                MyBase.Url = value
-            End Set
-        End Property
-        
-        Public Shadows Property UseDefaultCredentials() As Boolean
-            Get
-                Return MyBase.UseDefaultCredentials
-            End Get
-            Set
-                MyBase.UseDefaultCredentials = value
-                ' Any caller assignment, even of the same value, marks the setting as explicit,
-                ' and later Url changes then leave it unchanged.
-                Me.useDefaultCredentialsSetExplicitly = true
-            End Set
-        End Property
         
         '''<remarks/>
         Public Event GetTinInfoCompleted As GetTinInfoCompletedEventHandler
@@ -174,27 +118,6 @@ Namespace Fileupload
             End If
         End Sub
         
-        '''<remarks/>
-        Public Shadows Sub CancelAsync(ByVal userState As Object)
-            ' This cancels the pending call that was started with this userState. Its completion
-            ' event then reports Cancelled.
-            MyBase.CancelAsync(userState)
-        End Sub
-        
-        Private Function IsLocalFileSystemWebService(ByVal url As String) As Boolean
-            If ((url Is Nothing)  _
-                        OrElse (url Is String.Empty)) Then
-                Return false
-            End If
-            ' A relative or malformed address throws UriFormatException here, from the constructor
-            ' or from the Url setter.
-            Dim wsUri As System.Uri = New System.Uri(url)
-            If ((wsUri.Port >= 1024)  _
-                        AndAlso (String.Compare(wsUri.Host, "localHost", System.StringComparison.OrdinalIgnoreCase) = 0)) Then
-                Return true
-            End If
-            Return false
-        End Function
     End Class
     
     '''<remarks/>
@@ -219,52 +142,6 @@ Namespace Fileupload
                 ' and Cancelled before reading Result.
                 Me.RaiseExceptionIfNecessary
                 ' A successful reply always carries the return value in item 0.
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
-    End Class
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Public Class UploadEReturnFileCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
-        
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
-        End Sub
-        
-        '''<remarks/>
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),String)
-            End Get
-        End Property
-    End Class
-    
-    '''<remarks/>
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Public Class UploadRemXmlFileCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Private results() As Object
-        
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
-        End Sub
-        
-        '''<remarks/>
-        Public ReadOnly Property Result() As String
-            Get
-                Me.RaiseExceptionIfNecessary
                 Return CType(Me.results(0),String)
             End Get
         End Property

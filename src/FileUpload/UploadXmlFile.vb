@@ -21,7 +21,7 @@ Namespace FileUpload
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Web.Services.WebServiceBindingAttribute(Name:="UploadXmlFileSoap", [Namespace]:="http://tempuri.org/")>  _
-    Public Class UploadXmlFile
+    Partial Public Class UploadXmlFile
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
         ''' <summary>
