@@ -22,10 +22,9 @@ Partial Public Class MenuPage
 
     Private Sub lnkMainform_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkMainform.LinkClicked
         Try
-            ' The Scripting.FileSystemObject is created late-bound from its CLSID. It is kept
-            ' shared on Validate, so the folder calls below use the same instance.
-            Dim fsoGUID As New Guid("0D43FE01-F093-11CF-8940-00A0C9054228")
-            ReturnForm24.Validate.fso1 = Activator.CreateInstance(Type.GetTypeFromCLSID(fsoGUID))
+            ' A new Scripting.FileSystemObject is kept shared on Validate, so the folder calls
+            ' below use the same instance.
+            ReturnForm24.Validate.fso1 = New Scripting.FileSystemObject
 
             ' Only the file name is compared, after UCase, so any folder and any letter case are
             ' accepted. Any other name stops here, before any folder is created.

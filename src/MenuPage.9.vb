@@ -11,7 +11,6 @@ Partial Public Class MenuPage
     ''' </summary>
     Private Sub LinkLabel16_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel16.LinkClicked
         Try
-            Dim oType As Type
 
             Dim FldLen As ArrayList
             Dim FldType As ArrayList
@@ -19,11 +18,9 @@ Partial Public Class MenuPage
             Dim FldxmlTag As ArrayList
 
 
-            ' The object is created late-bound from its CLSID and stored in the shared
-            ' Validate.fso1, so later Validate calls use the instance made here. Each click
-            ' replaces it.
-            oType = Type.GetTypeFromCLSID(New Guid("0D43FE01-F093-11CF-8940-00A0C9054228"))
-            ReturnForm24.Validate.fso1 = Activator.CreateInstance(oType)
+            ' A new FileSystemObject is stored in the shared Validate.fso1, so later Validate
+            ' calls use the instance made here. Each click replaces it.
+            ReturnForm24.Validate.fso1 = New Scripting.FileSystemObject
 
 
             ' Upper-casing makes the name check case-insensitive. Only the file name is compared,
@@ -212,7 +209,6 @@ Partial Public Class MenuPage
     ''' </summary>
     Private Sub LinkLabel18_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel18.LinkClicked
         Try
-            Dim oType As Type
 
             Dim FldLen As ArrayList
             Dim FldType As ArrayList
@@ -220,8 +216,7 @@ Partial Public Class MenuPage
             Dim FldxmlTag As ArrayList
 
 
-            oType = Type.GetTypeFromCLSID(New Guid("0D43FE01-F093-11CF-8940-00A0C9054228"))
-            ReturnForm24.Validate.fso1 = Activator.CreateInstance(oType)
+            ReturnForm24.Validate.fso1 = New Scripting.FileSystemObject
 
 
             If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
@@ -418,7 +413,6 @@ Partial Public Class MenuPage
     ''' </summary>
     Private Sub LinkLabel20_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel20.LinkClicked
         Try
-            Dim oType As Type
 
             Dim FldLen As ArrayList
             Dim FldType As ArrayList
@@ -426,8 +420,7 @@ Partial Public Class MenuPage
             Dim FldxmlTag As ArrayList
 
 
-            oType = Type.GetTypeFromCLSID(New Guid("0D43FE01-F093-11CF-8940-00A0C9054228"))
-            ReturnForm24.Validate.fso1 = Activator.CreateInstance(oType)
+            ReturnForm24.Validate.fso1 = New Scripting.FileSystemObject
 
 
             If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then

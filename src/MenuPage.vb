@@ -139,14 +139,14 @@ Partial Public Class MenuPage
     Private Comm As OleDbCommand
     Private da As OleDbDataAdapter
     ''' <summary>
-    ''' The table field starts as Nothing, so reading its Rows before a table has been assigned
-    ''' throws.
+    ''' The table field starts as an empty table, so the first sheet handler can clear it before
+    ''' loading.
     ''' </summary>
-    Private dt As DataTable
-    Private SqlDataFunctions As DataFunctions
+    Private dt As New DataTable
+    Private SqlDataFunctions As New DataFunctions
 
 
-    Private FileUploadRef As FileUpload.UploadXmlFile
+    Private FileUploadRef As New FileUpload.UploadXmlFile
     ''' <summary>
     ''' String fields start as Nothing, not an empty string. Comparison with "" and concatenation
     ''' treat Nothing as empty, but calling a member such as Length on it throws.
