@@ -577,7 +577,7 @@ Partial Public Class MenuPage
             SQL = "SELECT * FROM [Form24_Annexure_D$]"
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
 
-            LinkLabel13.Visible = False
+            LinkLabel15.Visible = False
             GridData.Show()
             ' The row and column error lists that Validate holds for annexure D are passed in so
             ' the grid can mark the flagged cells.
@@ -603,7 +603,7 @@ Partial Public Class MenuPage
             SQL = "SELECT * FROM [Form24_Annexure_E$]"
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
 
-            LinkLabel13.Visible = False
+            LinkLabel17.Visible = False
             GridData.Show()
             GridData.LoadDatagrid(dt, "Form24AnnxE", ReturnForm24.Validate.RowErrAnnxE, ReturnForm24.Validate.ColErrAnnxE)
 
@@ -627,7 +627,7 @@ Partial Public Class MenuPage
             SQL = "SELECT * FROM [Form24_Annexure_F$]"
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
 
-            LinkLabel13.Visible = False
+            LinkLabel19.Visible = False
             GridData.Show()
             GridData.LoadDatagrid(dt, "Form24AnnxF", ReturnForm24.Validate.RowErrAnnxF, ReturnForm24.Validate.ColErrAnnxF)
 

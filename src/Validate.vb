@@ -575,6 +575,9 @@ Module Validate
                         Select Case j
                             Case 0
                                 TinGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(j)), "", DTab.Rows(i)(j)))
+                                ' The TIN is padded as soon as it is read, because its own column
+                                ' is checked against it next.
+                                If Mid(TinGlobal, 1, 1) <> "0" And Len(TinGlobal) = 10 Then TinGlobal = "0" & TinGlobal
                             Case 1
                                 YearGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(j)), "", DTab.Rows(i)(j)))
                             Case 2
@@ -583,9 +586,6 @@ Module Validate
                                 MonthGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(j)), "", DTab.Rows(i)(j)))
                             Case 4
                                 QuarterGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(j)), "", DTab.Rows(i)(j)))
-                                ' The TIN is padded only after the quarter column has been read,
-                                ' that is once all five header columns of row 0 are in.
-                                If Mid(TinGlobal, 1, 1) <> "0" And Len(TinGlobal) = 10 Then TinGlobal = "0" & TinGlobal
                         End Select
                     End If
 
@@ -849,7 +849,7 @@ Module Validate
             ' The day is checked against 1-31 whatever the month, so 31/02/2010 passes.
             If CInt(Mid(Fieldvalue, 1, 2)) < 1 Or CInt(Mid(Fieldvalue, 1, 2)) > 31 Then FuncError = FuncError & " Invalid " & FieldName & ". Day must be between 1 and 31." & vbCrLf
             If CInt(Mid(Fieldvalue, 4, 2)) < 1 Or CInt(Mid(Fieldvalue, 4, 2)) > 12 Then FuncError = FuncError & " Invalid " & FieldName & ". Month must be between 1 and 12." & vbCrLf
-            If CInt(Mid(Fieldvalue, 1, 2)) < 1 Then FuncError = FuncError & " Invalid " & FieldName & ". Year is Wrong." & vbCrLf
+            If CInt(Mid(Fieldvalue, 7, 4)) < 1 Then FuncError = FuncError & " Invalid " & FieldName & ". Year is Wrong." & vbCrLf
 
         End If
         Return FuncError
