@@ -34,6 +34,7 @@ Public Class GridData
         For k As Integer = 0 To RowErrors.Count - 1
             DataGridView1.Rows(RowErrors(k)).Cells(ColErrors(k)).Style.BackColor = Color.Red
         Next
+        DataGridView1.Invalidate()
     End Sub
 
     Private Sub btnCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheck.Click
