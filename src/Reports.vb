@@ -17,6 +17,20 @@ Public Class Reports
         Return random.Next(min, max)
 
     End Function
+    ''' <summary>
+    ''' Opens the PDF in the desktop's viewer. Mono cannot start a data file through the shell (it
+    ''' throws "Access denied"), so on Linux xdg-open opens it; without a viewer it stays on the desktop.
+    ''' </summary>
+    Private Sub OpenPdf(ByVal filePath As String)
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then
+            System.Diagnostics.Process.Start(filePath)
+        Else
+            Try
+                System.Diagnostics.Process.Start("xdg-open", """" & filePath & """")
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
+        End If
+    End Sub
     Public Sub FC_PrintAckReceipt(ds As DataSet, filename As String, fcid As String)
         ' Side margins are 2 points, with no top or bottom margin. The same page setup carries
         ' both the Original and the Duplicate copy.
@@ -53,7 +67,7 @@ Public Class Reports
         End Using
         ' This runs after the Using block so the file is closed before the default PDF viewer
         ' opens it.
-        System.Diagnostics.Process.Start(filePath)
+        OpenPdf(filePath)
 
     End Sub
 
@@ -509,7 +523,7 @@ Public Class Reports
 
             Doc.Close()
         End Using
-        System.Diagnostics.Process.Start(filePath)
+        OpenPdf(filePath)
 
 
     End Sub
