@@ -14,7 +14,7 @@ Imports ReturnForm24.FileUpload
 Public Class EReturnServiceTests
     Implements IClassFixture(Of EReturnServerFixture), IDisposable
 
-    Private Const Dealer As String = "09123456781", DealerPwd As String = "Dealer@123", DealerPan As String = "ABCPS1234K"
+    Private Const Dealer As String = "09123456789", DealerPwd As String = "Dealer@123", DealerPan As String = "ABCPS1234K"
     Private Const Dealer2 As String = "09234567892", Dealer2Pwd As String = "Gupta@456", Dealer2Pan As String = "AAGPG5678L"
     Private Const CscDealer As String = "09345678903", CscReceipt As String = "20250401000101"
     Private Const Fc As String = "FC0101", FcPwd As String = "Fc@0101", Key As String = "482913"
