@@ -13,6 +13,7 @@ Public Class EReturnServerFixture
 
     Private ReadOnly Server As Process
     Private ReadOnly OldProxy As IWebProxy = WebRequest.DefaultWebProxy
+    Private ReadOnly Opener As String = Path.Combine(Path.GetTempPath(), "ereturn-tests-bin")
 
     Public Sub New()
         If Not Answers() Then
@@ -30,7 +31,6 @@ Public Class EReturnServerFixture
         End If
         WebRequest.DefaultWebProxy = New WebProxy("http://localhost:8724/", True)
         Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
-        Dim Opener As String = Path.Combine(Path.GetTempPath(), "ereturn-tests-bin")
         Directory.CreateDirectory(Opener)
         File.WriteAllText(Path.Combine(Opener, "xdg-open"), "#!/bin/sh" & vbLf & "exit 0" & vbLf)
         Process.Start("chmod", "+x """ & Path.Combine(Opener, "xdg-open") & """").WaitForExit()
@@ -49,6 +49,7 @@ Public Class EReturnServerFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         WebRequest.DefaultWebProxy = OldProxy
+        Directory.Delete(Opener, True)
         If Server IsNot Nothing AndAlso Not Server.HasExited Then
             Server.Kill()
             Server.WaitForExit()
