@@ -24,8 +24,9 @@ Public Class EReturnServerFixture
             Dim Exe As String = Directory.GetFiles(Path.Combine(Root.FullName, "stubs", "EReturnServer", "bin"), "EReturnServer.exe", SearchOption.AllDirectories) _
                 .OrderByDescending(Function(f) File.GetLastWriteTime(f)).First()
             Server = Process.Start(New ProcessStartInfo("mono", """" & Exe & """") With {.UseShellExecute = False})
-            For i As Integer = 1 To 100
+            For i As Integer = 1 To 300
                 If Answers() Then Exit For
+                If Server.HasExited OrElse i = 300 Then Throw New InvalidOperationException("The e-return stand-in did not start: mono " & Exe)
                 Threading.Thread.Sleep(100)
             Next
         End If

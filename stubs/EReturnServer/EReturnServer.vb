@@ -24,9 +24,8 @@ Module EReturnServer
         Console.WriteLine("EReturnServer: listening on " & Address)
         ' One request at a time, so the service's state needs no locks.
         Do
-            Dim Context As HttpListenerContext = Listener.GetContext()
             Try
-                Answer(Context, Service)
+                Answer(Listener.GetContext(), Service)
             Catch ex As Exception
                 Console.Error.WriteLine("EReturnServer: " & ex.Message)
             End Try
