@@ -211,7 +211,6 @@ Partial Public Class MenuPage
                     lblmsg.Text = "Please note down your Receipt Number for any Future References "
                     lblRcptMsg.Text = lblRcptMsg.Text & ">> Main Form : Success" & Chr(13) & Chr(10)
                     lblRcpt.Text = Trim(Result)
-                    lblmsg.BringToFront() : lblRcpt.BringToFront() ' Mono's X11 driver leaves labels first sized here behind the group box
                     IsValid = True
                     lblIsValid.Text = "True"
 

@@ -18,14 +18,16 @@ Module Program
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             AddHandler Menu.Shown, Sub() Restack(Menu)
             AddHandler Menu.TabControl1.SelectedIndexChanged, Sub() Menu.BeginInvoke(New MethodInvoker(Sub() Restack(Menu.TabControl1.SelectedTab)))
+            WatchSizes(Menu)
         End If
         Application.Run(Menu)
     End Sub
 
     ''' <summary>
-    ''' Mono's X11 driver does not restack a tab page's controls when the page is first shown, so a
-    ''' group box laid out behind a page's fields can cover them. This raises every window under
-    ''' Parent, last control first, so that each ends up in its designed order.
+    ''' Mono's X11 driver does not restack a control's window when the window is first shown (a
+    ''' tab page selected, an empty label given its text), so a group box laid out behind a page's
+    ''' fields can cover them. This raises every window under Parent, last control first, so that
+    ''' each ends up in its designed order.
     ''' </summary>
     Private Sub Restack(ByVal Parent As Control)
         Dim SetZOrder As MethodInfo = Type.GetType("System.Windows.Forms.XplatUI, System.Windows.Forms").GetMethod("SetZOrder", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static)
@@ -33,6 +35,19 @@ Module Program
             Dim Child As Control = Parent.Controls(i)
             If Child.IsHandleCreated Then SetZOrder.Invoke(Nothing, {Child.Handle, IntPtr.Zero, True, False})
             Restack(Child)
+        Next
+    End Sub
+
+    ''' <summary>Restacks a shown control's parent whenever the control changes size.</summary>
+    Private Sub WatchSizes(ByVal Parent As Control)
+        For Each Child As Control In Parent.Controls
+            AddHandler Child.SizeChanged, Sub(sender, e)
+                                              Dim Resized As Control = CType(sender, Control)
+                                              If Resized.Parent IsNot Nothing AndAlso Resized.Parent.IsHandleCreated AndAlso Resized.Parent.Visible Then
+                                                  Resized.Parent.BeginInvoke(New MethodInvoker(Sub() Restack(Resized.Parent)))
+                                              End If
+                                          End Sub
+            WatchSizes(Child)
         Next
     End Sub
 
