@@ -7,9 +7,9 @@ Imports ReturnForm24.FileUpload
 
 ''' <summary>
 ''' Jobs 6 to 11 through MenuPage's own handlers against the e-return stand-in (Reports writing the
-''' PDFs from the DataSets it returns), then the rules they rest on, asked of the stand-in through
-''' the program's UploadXmlFile. The dealers, FCs and CSC receipt are those of
-''' stubs/EReturnServer/EReturnData.xml; each test takes a tax period its dealer has not filed yet.
+''' PDFs from the DataSets it returns), then the program's own error paths on those tabs. The
+''' dealers, FCs and CSC receipt are those of stubs/EReturnServer/EReturnData.xml; each test takes
+''' a tax period its dealer has not filed yet.
 ''' </summary>
 Public Class EReturnServiceTests
     Implements IClassFixture(Of EReturnServerFixture), IDisposable
@@ -290,19 +290,6 @@ Public Class EReturnServiceTests
 #Region "Rules"
 
     <Fact>
-    Public Sub WrongPasswordIsRefusedAsEachCallerBuildsIt()
-        Dim Period As String() = FreeMonth(Dealer)
-        Dim Main As XmlDocument = Doc(MainForm(Dealer, Period))
-        Assert.Equal("Invalid TIN or e-Return Password.", Service.New_UploadEReturnFile(Main, Key, Proof("Dealer@124", Dealer, Key), MenuPage.ToolVersion, DealerPan, "LOADFORM24XMLFILE", "Form24Main", False, Nothing, Nothing, Nothing))
-        ' The FC proves its password with password & id when taking a return ...
-        Assert.Equal("Invalid FC User ID or FC Password.", Service.FC_GetReceiptNumber(Fc, Proof(Fc, FcPwd, Key), Key, "LOADFORM24XMLFILE", MenuPage.ToolVersion, Dealer, "2", Period(0), Period(1), "0", "1", "700", DealerPan, "20/01/2027", "FORM-24", "4", "Y"))
-        Dim Receipt As String = FcReceipt(Dealer, DealerPan, Period)
-        ' ... and with id & password when uploading on it.
-        Assert.Equal("Invalid FC User ID or FC Password.", Service.FC_New_UploadRemXmlFile(Main, Fc, Receipt, "LOADFORM24XMLFILE", "Form24Main", MenuPage.ToolVersion, Proof(FcPwd, Fc, Key), Key, True, False, Nothing, Nothing, Nothing))
-        Assert.Equal(Receipt, Service.FC_New_UploadRemXmlFile(Main, Fc, Receipt, "LOADFORM24XMLFILE", "Form24Main", MenuPage.ToolVersion, Proof(Fc, FcPwd, Key), Key, True, False, Nothing, Nothing, Nothing))
-    End Sub
-
-    <Fact>
     Public Sub UnregisteredDealerIsSentToRegister()
         Using Boxes As New MessageBoxes With {.Answer = DialogResult.Yes}
             Using Menu As MenuPage = Open("D", Boxes, "TabPage2")
@@ -312,49 +299,54 @@ Public Class EReturnServiceTests
                 Assert.StartsWith("You are a New User.", Menu.lblRcptMsg.Text)
             End Using
         End Using
-        Assert.Equal("TIN 09999999990 is not registered for e-Return.", Service.CheckRetundate("09999999990", "2", "2025-2026", "4", "0", "0"))
     End Sub
 
     <Fact>
-    Public Sub ReceiptOfAnotherFcIsRefused()
+    Public Sub ServiceTabsTellTheUserWhatIsWrong()
         Dim Period As String() = FreeMonth(Dealer2)
-        Dim Receipt As String = FcReceipt(Dealer2, Dealer2Pan, Period)
-        Dim Token As String = Service.FC_TemporaryReceiptReport(Receipt, Fc, Proof(FcPwd, Fc, Key), Key).Tables("Data").Rows(0)("temptokennumber").ToString()
-        Assert.Equal(Receipt, Service.ifFCReceiptExist(Token, Fc))
-        Assert.Equal("Temporary Receipt Number " & Token & " was not issued by Facilitation Center FC0202.", Service.ifFCReceiptExist(Token, "FC0202"))
-        Dim Refusal As String = "Receipt Number " & Receipt & " was not issued by Facilitation Center FC0202."
-        Assert.Equal(Refusal, Service.FC_New_UploadRemXmlFile(Doc(MainForm(Dealer2, Period)), "FC0202", Receipt, "LOADFORM24XMLFILE", "Form24Main", MenuPage.ToolVersion, Proof("FC0202", "Fc@0202", Key), Key, True, False, Nothing, Nothing, Nothing))
-        Assert.Equal(Refusal, Service.FC_AcknowledgementReport(Receipt, "FC0202", Proof("Fc@0202", "FC0202", Key), Key, "FORM24").Tables("Error").Rows(0)(0))
-    End Sub
+        Using Boxes As New MessageBoxes
+            Using Menu As MenuPage = Open("F", Boxes, "TabPage7")
+                FillFcReceipt(Menu, Period)
+                Menu.txtFCRC_Panno.Text = "ABC12"
+                MessageBoxes.Raise(Menu, "Button5_Click")
+                Assert.Equal({"Invalid Pan Number."}, Boxes.Texts)
 
-    <Fact>
-    Public Sub SecondReturnForAPeriodIsRefused()
-        Dim Period As String() = FreeMonth(Dealer)
-        Dim Main As XmlDocument = Doc(MainForm(Dealer, Period))
-        Dim Receipt As String = Service.New_UploadEReturnFile(Main, Key, Proof(DealerPwd, Dealer, Key), MenuPage.ToolVersion, DealerPan, "LOADFORM24XMLFILE", "Form24Main", False, Nothing, Nothing, Nothing)
-        Dim Refusal As String = "Receipt Number " & Receipt & " already exists for this period."
-        Assert.Equal(Refusal, Service.New_UploadEReturnFile(Main, Key, Proof(DealerPwd, Dealer, Key), MenuPage.ToolVersion, DealerPan, "LOADFORM24XMLFILE", "Form24Main", False, Nothing, Nothing, Nothing))
-        Assert.Equal(Refusal, Service.ZeroReturnReceiptNo(ZeroForm(Dealer, Period, "0", "0"), Proof(DealerPwd, Dealer, Key), Key, "Form24ReturnMain", False, Nothing, Nothing, Nothing))
-        Assert.Equal(Refusal, FcReceipt(Dealer, DealerPan, Period))
-    End Sub
+                FillFcReceipt(Menu, Period)
+                Menu.ChkFCRC_ZeroReturn.Checked = True
+                Menu.txtFCRC_ITCBF.Text = "250" : Menu.txtFCRC_ITCCF.Text = "300"
+                Boxes.Texts.Clear()
+                MessageBoxes.Raise(Menu, "Button5_Click")
+                Assert.Equal({"Zero Detail Return Filing is not allowed for you.Please fill excel sheet for Form-24."}, Boxes.Texts)
 
-    <Fact>
-    Public Sub ZeroReturnNeedsEqualItcBroughtAndCarriedForward()
-        Dim Period As String() = FreeMonth(Dealer2)
-        Dim Refusal As String = "Zero Detail Return is not allowed: ITC brought forward and ITC carried forward differ."
-        Assert.Equal(Refusal, Service.ZeroReturnReceiptNo(ZeroForm(Dealer2, Period, "250", "300"), Proof(Dealer2Pwd, Dealer2, Key), Key, "Form24ReturnMain", False, Nothing, Nothing, Nothing))
-        Dim Receipt As String = FcReceipt(Dealer2, Dealer2Pan, Period)
-        Assert.Equal(Refusal, Service.FC_ZeroReturn(Fc, Proof(FcPwd, Fc, Key), Key, Receipt, "Form24ReturnMain", Dealer2, Period(0), "2", Period(1), "0", "250", "300"))
-        Assert.Equal("No return has been uploaded on Receipt Number " & Receipt & ".", Service.FC_AcknowledgementReport(Receipt, Fc, Proof(FcPwd, Fc, Key), Key, "FORM24").Tables("Error").Rows(0)(0))
-    End Sub
+                Menu.ChkFCRC_ZeroReturn.Checked = False
+                FillFcReceipt(Menu, Period)
+                Menu.txtFCRC_FcPwd.Text = "Fc@0102" : Menu.txtFCRC_ExpectedNoRec.Text = "12"
+                Boxes.Texts.Clear()
+                MessageBoxes.Raise(Menu, "Button5_Click")
+                Assert.StartsWith("Error - ", Assert.Single(Boxes.Texts))
+                Assert.False(Menu.lnkFCRC_PrintRC.Visible)
 
-    <Fact>
-    Public Sub InvalidPanOrReceiptNumberIsRefused()
-        Dim Main As XmlDocument = Doc(MainForm(Dealer, FreeMonth(Dealer)))
-        Dim Upload As Func(Of String, String) = Function(Pan) Service.New_UploadEReturnFile(Main, Key, Proof(DealerPwd, Dealer, Key), MenuPage.ToolVersion, Pan, "LOADFORM24XMLFILE", "Form24Main", False, Nothing, Nothing, Nothing)
-        Assert.Equal("Invalid PAN Number ABC12.", Upload("ABC12"))
-        Assert.Equal("PAN Number " & Dealer2Pan & " is not the PAN registered for TIN " & Dealer & ".", Upload(Dealer2Pan))
-        Assert.Equal("Invalid Receipt Number 20000101999999.", Service.New_UploadRemXmlFile(Main, "20000101999999", "LOADFORM24XMLFILE", "Form24Main", MenuPage.ToolVersion, Proof(DealerPwd, Dealer, Key), Key, False, False, Nothing, Nothing, Nothing))
+                Menu.TabControl1.SelectedTab = Menu.TabPage6
+                Menu.txtRptReceiptNo.Text = "2025040100010"
+                Boxes.Texts.Clear()
+                MessageBoxes.Raise(Menu, "btnRptAck_Click")
+                Assert.Equal({"Invalid Receipt No."}, Boxes.Texts)
+            End Using
+
+            Using Menu As MenuPage = Open("D", Boxes, "TabPage4")
+                FillZeroReturn(Menu, Dealer2, Dealer2Pwd, Period)
+                Menu.Combo_month.SelectedIndex = 0
+                MessageBoxes.Raise(Menu, "Button2_Click")
+                Assert.Equal({"please select month for Monthly Return"}, Boxes.Texts)
+            End Using
+
+            Using Menu As MenuPage = Open("C", Boxes, "TabPage3")
+                Menu.txtURcpt.Text = CscReceipt : Menu.txtVLEID.Text = "VLE0042" : Menu.txtRefNo.Text = "CSCREF7782"
+                Menu.txtXMLFold.Text = Path.GetTempPath()
+                MessageBoxes.Raise(Menu, "Button4_Click")
+                Assert.Equal("Invalid Receipt Number,VLE ID or Reference Number.", Menu.txtmsg1.Text)
+            End Using
+        End Using
     End Sub
 
 #End Region
