@@ -28,7 +28,7 @@ Partial Public Class MenuPage
 
             ' Only the file name is compared, after UCase, so any folder and any letter case are
             ' accepted. Any other name stops here, before any folder is created.
-            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If

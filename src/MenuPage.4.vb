@@ -19,7 +19,7 @@ Partial Public Class MenuPage
             ' Only the upper-cased file name is compared, so the workbook may sit in any folder
             ' and use any letter case. A workbook under another name is rejected before any folder
             ' is created.
-            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -186,138 +186,141 @@ Partial Public Class MenuPage
     ''' name, the Form24AnnxB name, LinkLabel11 and PB8 differ.
     ''' </summary>
     Private Sub lnkAnnxB_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnnxB.LinkClicked
-        ReturnForm24.Validate.fso1 = New FileSystemObject
+        Try
+            ReturnForm24.Validate.fso1 = New FileSystemObject
 
 
-        If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
-            MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
-            Exit Sub
-        End If
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
+                MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
+                Exit Sub
+            End If
 
-        If Not ReturnForm24.Validate.fso1.FolderExists(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\Form24Errors") Then
-            ReturnForm24.Validate.fso1.CreateFolder(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\Form24Errors")
-        End If
-        If Not ReturnForm24.Validate.fso1.FolderExists(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\XML") Then
-            ReturnForm24.Validate.fso1.CreateFolder(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\XML")
-        End If
-        If Not ReturnForm24.Validate.fso1.FolderExists(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\ZIP") Then
-            ReturnForm24.Validate.fso1.CreateFolder(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\ZIP")
-        End If
+            If Not ReturnForm24.Validate.fso1.FolderExists(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\Form24Errors") Then
+                ReturnForm24.Validate.fso1.CreateFolder(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\Form24Errors")
+            End If
+            If Not ReturnForm24.Validate.fso1.FolderExists(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\XML") Then
+                ReturnForm24.Validate.fso1.CreateFolder(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\XML")
+            End If
+            If Not ReturnForm24.Validate.fso1.FolderExists(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\ZIP") Then
+                ReturnForm24.Validate.fso1.CreateFolder(System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName) & "\ZIP")
+            End If
 
-        'check if values are valid..
-        If Not ReturnForm24.Validate.ChkValidExcelFile(OpenFileDialog1.FileName, "Form24_Annexure_B", 16) Then
-            lblerr.ForeColor = Color.Red
-            lblerr.Text = "Invalid Excel File.Please download Latest Excel Files from www.taxdept.example"
-            lblerr.Visible = True
-            Exit Sub
-        End If
+            'check if values are valid..
+            If Not ReturnForm24.Validate.ChkValidExcelFile(OpenFileDialog1.FileName, "Form24_Annexure_B", 16) Then
+                lblerr.ForeColor = Color.Red
+                lblerr.Text = "Invalid Excel File.Please download Latest Excel Files from www.taxdept.example"
+                lblerr.Visible = True
+                Exit Sub
+            End If
 
-        ' The previous table is cleared and disposed before the B sheet replaces it, so dt must be
-        ' set before this runs.
-        dt.Clear()
-        dt.Dispose()
-        SQL = "SELECT * FROM [Form24_Annexure_B$]"
-        dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Form24_Annexure_B")
+            ' The previous table is cleared and disposed before the B sheet replaces it, so dt must be
+            ' set before this runs.
+            dt.Clear()
+            dt.Dispose()
+            SQL = "SELECT * FROM [Form24_Annexure_B$]"
+            dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Form24_Annexure_B")
 
-        Dim LengthArray As New ArrayList
-        Dim DataTypeArray As New ArrayList
-        Dim ColnameArray As New ArrayList
-        Dim ErrorNames As New ArrayList
-        DataTypeArray.Add("TIN")
-        DataTypeArray.Add("AYear")
-        DataTypeArray.Add("TPeriod")
-        DataTypeArray.Add("Month")
-        DataTypeArray.Add("Quarter")
-        DataTypeArray.Add("Char")
-        DataTypeArray.Add("Date")
-        DataTypeArray.Add("CommCode")
-        DataTypeArray.Add("Number")
-        DataTypeArray.Add("Number")
-        DataTypeArray.Add("Number")
-        DataTypeArray.Add("Number")
-        DataTypeArray.Add("Number")
-        DataTypeArray.Add("STin")
-        DataTypeArray.Add("Char")
-        DataTypeArray.Add("Type")
+            Dim LengthArray As New ArrayList
+            Dim DataTypeArray As New ArrayList
+            Dim ColnameArray As New ArrayList
+            Dim ErrorNames As New ArrayList
+            DataTypeArray.Add("TIN")
+            DataTypeArray.Add("AYear")
+            DataTypeArray.Add("TPeriod")
+            DataTypeArray.Add("Month")
+            DataTypeArray.Add("Quarter")
+            DataTypeArray.Add("Char")
+            DataTypeArray.Add("Date")
+            DataTypeArray.Add("CommCode")
+            DataTypeArray.Add("Number")
+            DataTypeArray.Add("Number")
+            DataTypeArray.Add("Number")
+            DataTypeArray.Add("Number")
+            DataTypeArray.Add("Number")
+            DataTypeArray.Add("STin")
+            DataTypeArray.Add("Char")
+            DataTypeArray.Add("Type")
 
-        LengthArray.Add("11")
-        LengthArray.Add("9")
-        LengthArray.Add("1")
-        LengthArray.Add("2")
-        LengthArray.Add("1")
-        LengthArray.Add("20")
-        LengthArray.Add("10")
-        LengthArray.Add("8")
-        LengthArray.Add("15")
-        LengthArray.Add("18")
-        LengthArray.Add("18")
-        LengthArray.Add("18")
-        LengthArray.Add("18")
-        LengthArray.Add("11")
-        LengthArray.Add("15")
-        LengthArray.Add("1")
+            LengthArray.Add("11")
+            LengthArray.Add("9")
+            LengthArray.Add("1")
+            LengthArray.Add("2")
+            LengthArray.Add("1")
+            LengthArray.Add("20")
+            LengthArray.Add("10")
+            LengthArray.Add("8")
+            LengthArray.Add("15")
+            LengthArray.Add("18")
+            LengthArray.Add("18")
+            LengthArray.Add("18")
+            LengthArray.Add("18")
+            LengthArray.Add("11")
+            LengthArray.Add("15")
+            LengthArray.Add("1")
 
-        ColnameArray.Add("Dealer TIN")
-        ColnameArray.Add("Assessment Year")
-        ColnameArray.Add("Tax Period")
-        ColnameArray.Add("Month")
-        ColnameArray.Add("Quarter")
-        ColnameArray.Add("Invoice Number")
-        ColnameArray.Add("Invoice Date")
-        ColnameArray.Add("Commodity Code")
-        ColnameArray.Add("Commodity Quantity")
-        ColnameArray.Add("Taxable Goods")
-        ColnameArray.Add("VAT Charged")
-        ColnameArray.Add("SAT Charged")
-        ColnameArray.Add("Total Invoice Tax")
-        ColnameArray.Add("Vendor Customer TIN")
-        ColnameArray.Add("Unit")
-        ColnameArray.Add("Type(1/2)")
+            ColnameArray.Add("Dealer TIN")
+            ColnameArray.Add("Assessment Year")
+            ColnameArray.Add("Tax Period")
+            ColnameArray.Add("Month")
+            ColnameArray.Add("Quarter")
+            ColnameArray.Add("Invoice Number")
+            ColnameArray.Add("Invoice Date")
+            ColnameArray.Add("Commodity Code")
+            ColnameArray.Add("Commodity Quantity")
+            ColnameArray.Add("Taxable Goods")
+            ColnameArray.Add("VAT Charged")
+            ColnameArray.Add("SAT Charged")
+            ColnameArray.Add("Total Invoice Tax")
+            ColnameArray.Add("Vendor Customer TIN")
+            ColnameArray.Add("Unit")
+            ColnameArray.Add("Type(1/2)")
 
-        ErrorNames.Add("DealerTin")
-        ErrorNames.Add("AssYear")
-        ErrorNames.Add("TaxPeriod")
-        ErrorNames.Add("Month")
-        ErrorNames.Add("Quarter")
-        ErrorNames.Add("InvoiceNo")
-        ErrorNames.Add("InvoiceDate")
-        ErrorNames.Add("CommCode")
-        ErrorNames.Add("CommQty")
-        ErrorNames.Add("TaxGood")
-        ErrorNames.Add("TaxCharged")
-        ErrorNames.Add("SatCharged")
-        ErrorNames.Add("TaxInvoice")
-        ErrorNames.Add("VendorTin")
-        ErrorNames.Add("Unit")
-        ErrorNames.Add("Type")
-
-
-        ' With no rows the handler stops before CheckValues and leaves lblerr and PB8 as they
-        ' were.
-        If dt.Rows.Count = 0 Then
-            LinkLabel11.Text = "No Data Found.."
-            Exit Sub
-        End If
-        GridColumnLists("Form24AnnxB") = {DataTypeArray, LengthArray, ColnameArray, ErrorNames}
-        If Not ReturnForm24.Validate.CheckValues(dt, DataTypeArray, LengthArray, ColnameArray, ErrorNames, "Form24AnnxB", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) Then
-            lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\Form24Errors"
-            lblerr.ForeColor = Color.Red
-            lblerr.Visible = True
-            LinkLabel11.Enabled = True
-            LinkLabel11.Text = "Remove Errors"
-            PB8.Visible = True
-            PB8.Image = PB8.ErrorImage
-        Else
-            lblerr.Text = "XML Files created at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\XML"
-            lblerr.ForeColor = Color.Green
-            lblerr.Visible = True
-            LinkLabel11.Enabled = False
-            LinkLabel11.Text = "Success"
-            LinkLabel11.ForeColor = Color.Green
-            PB8.Visible = True
-        End If
+            ErrorNames.Add("DealerTin")
+            ErrorNames.Add("AssYear")
+            ErrorNames.Add("TaxPeriod")
+            ErrorNames.Add("Month")
+            ErrorNames.Add("Quarter")
+            ErrorNames.Add("InvoiceNo")
+            ErrorNames.Add("InvoiceDate")
+            ErrorNames.Add("CommCode")
+            ErrorNames.Add("CommQty")
+            ErrorNames.Add("TaxGood")
+            ErrorNames.Add("TaxCharged")
+            ErrorNames.Add("SatCharged")
+            ErrorNames.Add("TaxInvoice")
+            ErrorNames.Add("VendorTin")
+            ErrorNames.Add("Unit")
+            ErrorNames.Add("Type")
 
 
+            ' With no rows the handler stops before CheckValues and leaves lblerr and PB8 as they
+            ' were.
+            If dt.Rows.Count = 0 Then
+                LinkLabel11.Text = "No Data Found.."
+                Exit Sub
+            End If
+            GridColumnLists("Form24AnnxB") = {DataTypeArray, LengthArray, ColnameArray, ErrorNames}
+            If Not ReturnForm24.Validate.CheckValues(dt, DataTypeArray, LengthArray, ColnameArray, ErrorNames, "Form24AnnxB", System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString()) Then
+                lblerr.Text = "Error Found.Please refer to error file at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\Form24Errors"
+                lblerr.ForeColor = Color.Red
+                lblerr.Visible = True
+                LinkLabel11.Enabled = True
+                LinkLabel11.Text = "Remove Errors"
+                PB8.Visible = True
+                PB8.Image = PB8.ErrorImage
+            Else
+                lblerr.Text = "XML Files created at " & System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName).ToString() & "\XML"
+                lblerr.ForeColor = Color.Green
+                lblerr.Visible = True
+                LinkLabel11.Enabled = False
+                LinkLabel11.Text = "Success"
+                LinkLabel11.ForeColor = Color.Green
+                PB8.Visible = True
+            End If
+
+        Catch ex As Exception
+            MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
+        End Try
     End Sub
 #End Region
 
@@ -333,7 +336,7 @@ Partial Public Class MenuPage
 
             ReturnForm24.Validate.fso1 = New FileSystemObject
 
-            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -498,7 +501,7 @@ Partial Public Class MenuPage
 
             ReturnForm24.Validate.fso1 = New FileSystemObject
 
-            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
+            If UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If

@@ -176,7 +176,7 @@ Partial Public Class MenuPage
             If fso1.FolderExists(Path.GetDirectoryName(OpenFileDialog1.FileName) & "\ZIP") = False Then
                 fso1.CreateFolder(Path.GetDirectoryName(OpenFileDialog1.FileName) & "\ZIP")
             End If
-            If ChkValidExcelFile(OpenFileDialog1.FileName, "Tax_Detail_Sale", 10) = False Then
+            If ChkValidExcelFile(OpenFileDialog1.FileName, "Tax_Detail_Purchase", 10) = False Then
                 lblerr.ForeColor = Color.Red
                 lblerr.Text = "Invalid Excel File.Please download Latest Excel Files from www.talleza.nic.in"
                 lblerr.Visible = True

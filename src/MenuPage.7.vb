@@ -193,6 +193,13 @@ Partial Public Class MenuPage
                                 FileUploadRef.Isdefaulter(Result, pan_No, xNodes(0).ChildNodes(2).InnerText.Trim, xNodes(0).ChildNodes(1).InnerText.Trim, xNodes(0).ChildNodes(3).InnerText.Trim, xNodes(0).ChildNodes(4).InnerText.Trim, defaulterResult)
                             End If
                         End If
+                    Else
+                        Result = FileUploadRef.New_UploadEReturnFile(xDoc, randomPIN, hashvalue, ToolVersion, Trim(txtPan.Text), "LOADFORM24XMLFILE", "Form24Main", IsDigiSign, thumbpring, Subject, Sno)
+                        If defaulterResult(0) <> "Success" Then
+                            If IsNumeric(Result) Then
+                                FileUploadRef.Isdefaulter(Result, pan_No, xNodes(0).ChildNodes(2).InnerText.Trim, xNodes(0).ChildNodes(1).InnerText.Trim, xNodes(0).ChildNodes(3).InnerText.Trim, xNodes(0).ChildNodes(4).InnerText.Trim, defaulterResult)
+                            End If
+                        End If
                     End If
                     lblRcptMsg.Text = lblRcptMsg.Text & ">> Form-24 Main Form : " & Result & Chr(13) & Chr(10)
                 Else
@@ -221,6 +228,11 @@ Partial Public Class MenuPage
             End If
 
         Next
+
+        If Not IsNumeric(Result) Then
+            lblRcptMsg.Text = ">> Main Form is Mandatory to upload"
+            Exit Sub
+        End If
 
         For Each fi In aryFi
             If UCase(fi.Name) = "FORM24VATNONVAT.XML" Then

@@ -25,7 +25,7 @@ Partial Public Class MenuPage
 
             ' Upper-casing makes the name check case-insensitive. Only the file name is compared,
             ' not its folder, and any other name stops here before any folder is created.
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -219,7 +219,7 @@ Partial Public Class MenuPage
             ReturnForm24.Validate.fso1 = New Scripting.FileSystemObject
 
 
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If
@@ -423,7 +423,7 @@ Partial Public Class MenuPage
             ReturnForm24.Validate.fso1 = New Scripting.FileSystemObject
 
 
-            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLXS" Then
+            If UCase(System.IO.Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLS" And UCase(Path.GetFileName(OpenFileDialog1.FileName)) <> "RETURNFORM24.XLSX" Then
                 MsgBox("Sorry, Incorrect file selected", MsgBoxStyle.Critical, "File not correct")
                 Exit Sub
             End If

@@ -539,8 +539,8 @@ Public Class Reports
         Dim font3Small As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Verdana", 9, Font.NORMAL, BaseColor.BLACK)
 
 
-        ' This table has four columns, laid out as two label/value pairs per row. The Digitised
-        ' and Signature rows pair one label with a value spanning 3.
+        ' This table has four columns, laid out as two label/value pairs per row. The FC Address,
+        ' Digitised and Signature rows pair one label with a value spanning 3.
         Dim currenttable As PdfPTable = New PdfPTable(4)
         Dim cell As New PdfPCell()
 
@@ -756,6 +756,7 @@ Public Class Reports
         currenttable.AddCell(cell)
         cell = New PdfPCell(New Phrase(ds.Tables("Data").Rows(0)("FC_address").ToString(), font3Small))
         cell.HorizontalAlignment = Element.ALIGN_LEFT
+        cell.Colspan = 3
         currenttable.AddCell(cell)
         cell = New PdfPCell(New Phrase("Digitised By SELVOTEC/FC", font3Small))
         cell.HorizontalAlignment = Element.ALIGN_LEFT

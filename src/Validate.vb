@@ -250,9 +250,9 @@ Module Validate
                     If ColumnType(j) = "EXUPTin" Then ErrorMessage = ErrorMessage & FuncEXUPTin(EachValue, ColumnLength(j), ColumnName(j))
                     ' A column with an empty name is still validated but left out of the XML.
                     If Not ColumnName(j) = String.Empty Then
-                        ' Values go into the XML unescaped. This is why the numeric and text
-                        ' checks reject "&", which would leave a file ReadXmlSafe cannot load.
-                        XMLFile.WriteLine("<" & ColumnXmlTag(j) & ">" & EachValue & "</" & ColumnXmlTag(j) & ">")
+                        ' Values are escaped, so a "<" or ">" in a text cell still leaves a file
+                        ' ReadXmlSafe can load.
+                        XMLFile.WriteLine("<" & ColumnXmlTag(j) & ">" & System.Security.SecurityElement.Escape(EachValue) & "</" & ColumnXmlTag(j) & ">")
                     End If
 
                     If Not String.IsNullOrEmpty(ErrorMessage) Then
@@ -428,7 +428,7 @@ Module Validate
                 ' On the main form, fields are dropped from the XML by zero length rather than by
                 ' empty name.
                 If Not CInt(ColumnLength(i)) = 0 Then
-                    XMLFile.WriteLine("<" & ColumnXmlTag(i) & ">" & EachValue & "</" & ColumnXmlTag(i) & ">")
+                    XMLFile.WriteLine("<" & ColumnXmlTag(i) & ">" & System.Security.SecurityElement.Escape(EachValue) & "</" & ColumnXmlTag(i) & ">")
                 End If
 
                 If Not String.IsNullOrEmpty(ErrorMessage) Then
@@ -472,7 +472,8 @@ Module Validate
     End Function
     ''' <summary>
     ''' Same flow as CheckValues for grid sheets. The header globals are filled column by column
-    ''' within row 0, and STin and EXUPTin columns are not checked here.
+    ''' within row 0 (month and quarter with the period), and STin and EXUPTin columns are not
+    ''' checked here.
     ''' </summary>
     Public Function CheckGridValues(ByVal DTab As DataTable, ByVal ColumnType As ArrayList, ByVal ColumnLength As ArrayList, ByVal ColumnName As ArrayList, ByVal ColumnXmlTag As ArrayList, ByVal XMLRootTag As String, ByVal DirectoryName As String) As Boolean
         Dim ErrMessageBox As Boolean = False
@@ -582,6 +583,9 @@ Module Validate
                                 YearGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(j)), "", DTab.Rows(i)(j)))
                             Case 2
                                 PeriodGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(j)), "", DTab.Rows(i)(j)))
+                                ' The period is checked against month and quarter, so they are read now.
+                                MonthGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(3)), "", DTab.Rows(i)(3)))
+                                QuarterGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(4)), "", DTab.Rows(i)(4)))
                             Case 3
                                 MonthGlobal = Trim(IIf(IsDBNull(DTab.Rows(i)(j)), "", DTab.Rows(i)(j)))
                             Case 4
@@ -620,7 +624,7 @@ Module Validate
                     If ColumnType(j) = "CommCode" Then ErrorMessage = ErrorMessage & FuncCommCode(EachValue, ColumnLength(j), ColumnName(j))
                     If ColumnType(j) = "Type" Then ErrorMessage = ErrorMessage & FuncType(EachValue, ColumnLength(j), ColumnName(j))
                     If Not ColumnName(j) = String.Empty Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(j) & ">" & EachValue & "</" & ColumnXmlTag(j) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(j) & ">" & System.Security.SecurityElement.Escape(EachValue) & "</" & ColumnXmlTag(j) & ">")
                     End If
 
                     If Not String.IsNullOrEmpty(ErrorMessage) Then
@@ -799,7 +803,7 @@ Module Validate
             If Not IsNumeric(month) Then
                 FuncError = FuncError & "  " & FieldName & " must be numeric" & vbCrLf
             End If
-            If Not String.IsNullOrEmpty(month) And Not month = "" Then
+            If Not String.IsNullOrEmpty(month) And Not month = "" AndAlso IsNumeric(month) Then
                 If CInt(month) > 12 Then
                     FuncError = FuncError & "  " & FieldName & " must be within the range of 1-12 only." & vbCrLf
                 End If
@@ -821,7 +825,7 @@ Module Validate
                 FuncError = FuncError & " Length of " & FieldName & " Must be Maximum " & FieldLength & vbCrLf
             End If
             If Not IsNumeric(quarter) Then FuncError = FuncError & " " & FieldName & " Must be Numeric." & vbCrLf
-            If Not String.IsNullOrEmpty(quarter) And Not quarter = "" Then
+            If Not String.IsNullOrEmpty(quarter) And Not quarter = "" AndAlso IsNumeric(quarter) Then
                 ' The string is compared with the number 4 through late-bound conversion, so "10"
                 ' counts as 10, not as text.
                 If quarter > 4 Then FuncError = FuncError & " " & FieldName & " Must be in the Range 1-4" & vbCrLf
@@ -1069,10 +1073,10 @@ Module Validate
     End Function
     ''' <summary>
     ''' Writes to the file opened by a check call. XMLFile is Nothing outside one, so this only
-    ''' works while a check is running. The value is trimmed but not escaped.
+    ''' works while a check is running. The value is trimmed and escaped.
     ''' </summary>
     Public Sub GenerateXML(ByVal RSData As String, ByVal TagXML As String)
-        XMLFile.WriteLine("<" & TagXML & ">" & Trim(RSData) & "</" & TagXML & ">")
+        XMLFile.WriteLine("<" & TagXML & ">" & System.Security.SecurityElement.Escape(Trim(RSData)) & "</" & TagXML & ">")
     End Sub
 
     ''' <summary>

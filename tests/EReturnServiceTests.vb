@@ -166,6 +166,17 @@ Public Class EReturnServiceTests
                 Assert.Contains(Boxes.Texts, Function(t) t.StartsWith("Receipt Number " & Receipt & " already exist for this period."))
                 Assert.Equal(Receipt, Menu.lblRcpt.Text)
                 Assert.Contains(">> Form XXIV Commission Agent : Success", Menu.lblRcptMsg.Text)
+
+                ' No: the main form goes up for a new receipt, and the service's answer is shown.
+                Boxes.Answer = DialogResult.No
+                Menu.txtXml.Text = XmlFolder(Dealer, Period, "700")
+                MessageBoxes.Raise(Menu, "btnUpload_Click")
+                Assert.Contains(">> Form-24 Main Form : Receipt Number " & Receipt & " already exists for this period.", Menu.lblRcptMsg.Text)
+
+                ' Without a main form nothing goes up, not even on the receipt still shown.
+                File.Delete(Path.Combine(Menu.txtXml.Text, "Form24MainForm.xml"))
+                MessageBoxes.Raise(Menu, "btnUpload_Click")
+                Assert.Equal(">> Main Form is Mandatory to upload", Menu.lblRcptMsg.Text)
             End Using
         End Using
     End Sub
@@ -245,6 +256,10 @@ Public Class EReturnServiceTests
                 For Each Value As String In {"(" & Fc & "-", "(" & Dealer2 & ")", "(" & Dealer2Pan & ")", "(4500)", "(12)", "(Gupta Hardware Stores)"}
                     Assert.Contains(Value, Pdf)
                 Next
+                ' "Digitised By" starts a row of its own, in the labels' column, not beside the FC's address.
+                Dim LabelX As Func(Of String, String) = Function(Label) RegularExpressions.Regex.Match(Pdf, "([\d.]+) [\d.]+ Tm\s+/F\d+ 9 Tf\s+0 0 0 rg\s+\(" & Label & "\)").Groups(1).Value
+                Assert.NotEmpty(LabelX("FC ID"))
+                Assert.Equal(LabelX("FC ID"), LabelX("Digitised By"))
 
                 FillFcReceipt(Menu, FreeMonth(Dealer2))
                 Menu.ChkFCRC_ZeroReturn.Checked = True

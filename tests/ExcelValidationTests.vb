@@ -3,7 +3,7 @@ Imports Ionic.Zip
 ''' <summary>
 ''' The "Validate Excel and Create ZIP" tab, run through MenuPage's own handlers on copies of the
 ''' workbooks under Data/Excel: good/ holds a clean return, bad/ the same return with faults in
-''' Main_Form, Form24_Annexure_A and Vat_Bank_Detail.
+''' Main_Form, Form24_Annexure_A, Vat_Bank_Detail and Tax_Detail_Purchase (no marker).
 ''' </summary>
 Public Class ExcelValidationTests
     Implements IDisposable
@@ -27,9 +27,9 @@ Public Class ExcelValidationTests
     End Sub
 
     ''' <summary>Copies a fixture workbook into a fresh folder and picks it, as LinkLabel1 does.</summary>
-    Private Sub Pick(ByVal Fixture As String)
+    Private Sub Pick(ByVal Fixture As String, Optional ByVal Name As String = "ReturnForm24.xls")
         Directory.CreateDirectory(Folder)
-        Menu.OpenFileDialog1.FileName = Path.Combine(Folder, "ReturnForm24.xls")
+        Menu.OpenFileDialog1.FileName = Path.Combine(Folder, Name)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Excel", Fixture, "ReturnForm24.xls"), Menu.OpenFileDialog1.FileName)
         DIRName = Folder
     End Sub
@@ -75,6 +75,11 @@ Public Class ExcelValidationTests
         Next
         Assert.Empty(Boxes.Texts)
         Assert.Contains("<InvoiceDate>05/04/2025</InvoiceDate>", File.ReadAllText(Output("XML", "Form24AnnexureA1.xml")))
+
+        ' The same workbook saved in the newer format, ReturnForm24.xlsx, passes every link's name check.
+        Pick("good", "ReturnForm24.xlsx")
+        ValidateAllSheets()
+        Assert.Empty(Boxes.Texts)
     End Sub
 
     <Fact>
@@ -112,11 +117,21 @@ Public Class ExcelValidationTests
             Rows.Rows(1)(7) = "01010101"
             Rows.Rows(1)(13) = "9876543210"
             Rows.Rows(1)(15) = "2"
+            Rows.Rows(0)(3) = "0"
+            MessageBoxes.Raise(Grid, "btnCheck_Click")
+            Assert.Equal("Error Found.Please refer to error file at " & Folder & "\Form24Errors", Grid.lblMsg.Text)
+
+            ' Month put right again: the first row's period is checked against its own month, not the last run's.
+            Rows.Rows(0)(3) = "4"
+            Rows.Rows(1)(5) = "INV<12"
             MessageBoxes.Raise(Grid, "btnCheck_Click")
 
             Assert.Equal("XML Files created at " & Folder & "\XML", Grid.lblMsg.Text)
             Assert.True(File.Exists(Output("ZIP", "Form24AnnexureA.zip")))
             Assert.Contains("<CommCode>01010101</CommCode>", File.ReadAllText(Output("XML", "Form24AnnexureA.xml")))
+            Dim Written As New Xml.XmlDocument
+            Written.Load(Output("XML", "Form24AnnexureA.xml"))
+            Assert.Equal("INV<12", Written.GetElementsByTagName("InvoiceNo")(1).InnerText)
             Assert.Empty(RowErrAnnxA)
         Finally
             Grid.Close()
@@ -163,6 +178,16 @@ Public Class ExcelValidationTests
         Click("lnkMainform_LinkClicked")
         Assert.Equal("Error Found.Please refer to error file at " & Folder & "\Form24Errors", Menu.lblerr.Text)
         Assert.Contains("Month and Quarter must be 0 for Tax Period=1", File.ReadAllText(Output("Form24Errors", "Form24MainForm.txt")))
+
+        ' The purchase sheet's own marker is checked (this workbook's sale sheet has one, its purchase sheet not).
+        Click("TaxDtlP_LinkClicked")
+        Assert.StartsWith("Invalid Excel File.", Menu.lblerr.Text)
+        Assert.False(File.Exists(Output("XML", "Form24TaxDetailP.xml")))
+
+        ' A workbook gone since it was picked gets the handler's message, not an unhandled exception.
+        File.Delete(Menu.OpenFileDialog1.FileName)
+        Click("lnkAnnxB_LinkClicked")
+        Assert.Equal({"An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department"}, Boxes.Texts)
     End Sub
 
     <Fact>
@@ -183,6 +208,8 @@ Public Class ExcelValidationTests
         Assert.Contains("Must be 1,2 or 3", FuncPeriod("4", 1, "Tax Period"))
         Assert.Contains("must be within the range of 1-12 only", FuncMonth("13", 2, "Month"))
         Assert.Contains("Must be in the Range 1-4", FuncQuarter("5", 1, "Quarter"))
+        Assert.Contains("must be numeric", FuncMonth("Apr", 2, "Month"))
+        Assert.Contains("Must be Numeric.", FuncQuarter("I", 1, "Quarter"))
     End Sub
 
     <Fact>
