@@ -105,7 +105,7 @@ Partial Public Class MenuPage
                     ElseIf Not IsNumeric(Trim(txtFCRC_ITCCF.Text)) Then
                         MsgBox("Invalid ITC Carried Forward.")
                         Exit Sub
-                    ElseIf Not ((Trim(txtFCRC_ITCBF.Text)) = (Trim(txtFCRC_ITCCF.Text))) Then
+                    ElseIf Not (CDbl(Trim(txtFCRC_ITCBF.Text)) = CDbl(Trim(txtFCRC_ITCCF.Text))) Then
                         MsgBox("Zero Detail Return Filing is not allowed for you." + "Please fill excel sheet for Form-24.")
                         Exit Sub
                     End If
@@ -190,9 +190,9 @@ Partial Public Class MenuPage
             If DsRpt.Tables.Contains("Error") Then
                 MessageBox.Show(DsRpt.Tables("Error").Rows(0).Item(0).ToString)
             Else
-                Dim refferenceNumber As String = txtRptReceiptNo.Text
+                Dim refferenceNumber As String = ReceiptNumber
                 If DsRpt.Tables.Contains("Data") Then
-                    If DsRpt.Tables(0).Rows.Count > 0 Then
+                    If DsRpt.Tables("Data").Rows.Count > 0 Then
                         RptObj.FCRC_PrintTemporaryReceipt(DsRpt, refferenceNumber)
                         MessageBox.Show("Report Has been saved on your Desktop.!!")
                     Else

@@ -9,7 +9,7 @@ Partial Public Class MenuPage
 
     Shared printtable As DataTable = New DataTable
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        OpenFileDialog1.InitialDirectory = Application.ExecutablePath
+        OpenFileDialog1.InitialDirectory = Application.StartupPath
         ' The first filter entry matches only a file named exactly ReturnForm24.xls. The second
         ' entry lets any file be picked, and the name is checked later.
         OpenFileDialog1.Filter = "VAT Excel Files|ReturnForm24.xls|All files|*.*"
@@ -214,6 +214,7 @@ Partial Public Class MenuPage
                 LinkLabel4.Text = "Success"
                 LinkLabel4.ForeColor = Color.Green
                 PB1.Visible = True
+                PB1.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB1.Image"), System.Drawing.Image)
             End If
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)

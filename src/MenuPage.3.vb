@@ -133,6 +133,7 @@ Partial Public Class MenuPage
                 LinkLabel5.Text = "Success"
                 LinkLabel5.ForeColor = Color.Green
                 PB2.Visible = True
+                PB2.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB2.Image"), System.Drawing.Image)
 
             End If
         Catch ex As Exception
@@ -260,6 +261,7 @@ Partial Public Class MenuPage
                     LinkLabel8.Text = "Success"
                     LinkLabel8.ForeColor = Color.Green
                     PB4.Visible = True
+                    PB4.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB4.Image"), System.Drawing.Image)
 
                 End If
             End If
@@ -403,6 +405,7 @@ Partial Public Class MenuPage
                     LinkLabel3.Text = "Success"
                     LinkLabel3.ForeColor = Color.Green
                     PB5.Visible = True
+                    PB5.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB5.Image"), System.Drawing.Image)
 
                 End If
             End If
@@ -565,6 +568,7 @@ Partial Public Class MenuPage
                     LinkLabel9.Text = "Success"
                     LinkLabel9.ForeColor = Color.Green
                     PB6.Visible = True
+                    PB6.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB6.Image"), System.Drawing.Image)
 
                 End If
             End If

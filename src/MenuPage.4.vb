@@ -168,6 +168,7 @@ Partial Public Class MenuPage
                 LinkLabel10.Text = "Success"
                 LinkLabel10.ForeColor = Color.Green
                 PB7.Visible = True
+                PB7.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB7.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -316,6 +317,7 @@ Partial Public Class MenuPage
                 LinkLabel11.Text = "Success"
                 LinkLabel11.ForeColor = Color.Green
                 PB8.Visible = True
+                PB8.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB8.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -482,6 +484,7 @@ Partial Public Class MenuPage
                 LinkLabel12.Text = "Success"
                 LinkLabel12.ForeColor = Color.Green
                 PB9.Visible = True
+                PB9.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB9.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -607,6 +610,7 @@ Partial Public Class MenuPage
                 LinkLabel14.Text = "Success"
                 LinkLabel14.ForeColor = Color.Green
                 PB14.Visible = True
+                PB14.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB14.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception

@@ -135,12 +135,13 @@ Partial Public Class MenuPage
                     lblerr.ForeColor = Color.Green
                     lblerr.Visible = True
                     ' On success the link is disabled, so the grid cannot be opened from here for
-                    ' a sheet that passed. The picture box is shown with the image it already
-                    ' holds.
+                    ' a sheet that passed. The picture box gets its success image back from the
+                    ' form's resources, in case an earlier failed run set the error image.
                     LinkLabel6.Enabled = False
                     LinkLabel6.Text = "Success"
                     LinkLabel6.ForeColor = Color.Green
                     PB3.Visible = True
+                    PB3.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB3.Image"), System.Drawing.Image)
 
                 End If
             End If
@@ -264,6 +265,7 @@ Partial Public Class MenuPage
                     LinkLabel7.Text = "Success"
                     LinkLabel7.ForeColor = Color.Green
                     PB31.Visible = True
+                    PB31.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB31.Image"), System.Drawing.Image)
 
                 End If
             End If
@@ -432,6 +434,7 @@ Partial Public Class MenuPage
                     LinkLabel13.Text = "Success"
                     LinkLabel13.ForeColor = Color.Green
                     PB10.Visible = True
+                    PB10.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB10.Image"), System.Drawing.Image)
                 End If
             End If
         Catch ex As Exception

@@ -189,6 +189,7 @@ Partial Public Class MenuPage
                 LinkLabel15.Text = "Success"
                 LinkLabel15.ForeColor = System.Drawing.Color.Green
                 PB11.Visible = True
+                PB11.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB11.Image"), System.Drawing.Image)
             End If
 
 
@@ -396,6 +397,7 @@ Partial Public Class MenuPage
                 LinkLabel17.Text = "Success"
                 LinkLabel17.ForeColor = System.Drawing.Color.Green
                 PB12.Visible = True
+                PB12.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB12.Image"), System.Drawing.Image)
             End If
 
 
@@ -553,6 +555,7 @@ Partial Public Class MenuPage
                 LinkLabel19.Text = "Success"
                 LinkLabel19.ForeColor = System.Drawing.Color.Green
                 PB13.Visible = True
+                PB13.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB13.Image"), System.Drawing.Image)
             End If
 
 

@@ -142,7 +142,7 @@ Partial Public Class MenuPage
             ElseIf IsNumeric(Trim(ITCCFrwd.Text)) = False Then
                 MsgBox("Invalid ITC Carried Forward.", vbOKOnly)
                 Exit Sub
-            ElseIf Trim(ITCBFrwd.Text) <> Trim(ITCCFrwd.Text) Then
+            ElseIf CDbl(Trim(ITCBFrwd.Text)) <> CDbl(Trim(ITCCFrwd.Text)) Then
                 MsgBox("Zero Detail Return Filing is not allowed for you.Please fill excel sheet for Form-24.", vbOKOnly)
                 Exit Sub
             Else
@@ -404,9 +404,11 @@ Partial Public Class MenuPage
             Else
                 Dim RcvNo As String = txtRptReceiptNo.Text
                 If RetData.Tables.Contains("Data") Then
-                    If RetData.Tables(0).Rows.Count > 0 Then
+                    If RetData.Tables("Data").Rows.Count > 0 Then
                         ST.FC_PrintAckReceipt(RetData, RcvNo, txtRptNFCID.Text)
                         System.Windows.Forms.MessageBox.Show("Report Has been saved on your Desktop.!!")
+                    Else
+                        System.Windows.Forms.MessageBox.Show("Records Not Found...!!!")
                     End If
                 Else
                     System.Windows.Forms.MessageBox.Show("Records Not Found...!!!")

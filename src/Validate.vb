@@ -387,6 +387,7 @@ Module Validate
 
             For i As Integer = 0 To DTab.Rows.Count - 1
 
+                ErrMsgCol = False
                 EachValue = String.Empty
                 ErrorMessage = String.Empty
                 EachValue = Trim(IIf(IsDBNull(DTab.Rows(i)(1)), "", DTab.Rows(i)(1)))
@@ -1166,10 +1167,13 @@ Module Validate
 
 
         Oledbconn.Open()
-        objCmdSelect = New OleDbCommand(strSql, Oledbconn)
-        objAdapter1.SelectCommand = objCmdSelect
-        objAdapter1.Fill(Myds, "Data")
-        Oledbconn.Close()
+        Try
+            objCmdSelect = New OleDbCommand(strSql, Oledbconn)
+            objAdapter1.SelectCommand = objCmdSelect
+            objAdapter1.Fill(Myds, "Data")
+        Finally
+            Oledbconn.Close()
+        End Try
 
         If (IIf(IsDBNull(Myds.Tables("Data").Rows(0)(ColumnIndex)), "", Myds.Tables("Data").Rows(0)(ColumnIndex))) = "NICSIO12345" Then
             Return True
