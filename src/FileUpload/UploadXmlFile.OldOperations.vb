@@ -5,7 +5,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Fileupload
+Namespace FileUpload
     
     Partial Public Class UploadXmlFile
         
