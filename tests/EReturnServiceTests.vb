@@ -6,10 +6,10 @@ Imports iTextSharp.text.pdf
 Imports ReturnForm24.FileUpload
 
 ''' <summary>
-''' Jobs 6 to 11 through MenuPage's own handlers against the e-return stand-in (Reports writing the
-''' PDFs from the DataSets it returns), then the program's own error paths on those tabs. The
-''' dealers, FCs and CSC receipt are those of stubs/EReturnServer/EReturnData.xml; each test takes
-''' a tax period its dealer has not filed yet.
+''' The upload, zero-return, signature, receipt and report tabs through MenuPage's own handlers
+''' against the e-return stand-in (Reports writing the PDFs from the DataSets it returns), then
+''' the program's own error paths on those tabs. The dealers, FCs and CSC receipt are those of
+''' stubs/EReturnServer/EReturnData.xml; each test takes a tax period its dealer has not filed yet.
 ''' </summary>
 Public Class EReturnServiceTests
     Implements IClassFixture(Of EReturnServerFixture), IDisposable
@@ -77,7 +77,7 @@ Public Class EReturnServiceTests
     End Function
 
     ''' <summary>
-    ''' The XML folder the Excel jobs write for a monthly return: main form (net tax 700), bank
+    ''' The XML folder the Excel links write for a monthly return: main form (net tax 700), bank
     ''' details (Deposited), two Annexure-A rows and one commission-agent row.
     ''' </summary>
     Private Function XmlFolder(ByVal Tin As String, ByVal Period As String(), ByVal Deposited As String) As String
@@ -143,10 +143,10 @@ Public Class EReturnServiceTests
 
 #End Region
 
-#Region "Jobs"
+#Region "Service tabs"
 
     <Fact>
-    Public Sub Job6_DealerUploadsReturnThenUploadsItAgainOnItsReceipt()
+    Public Sub DealerUploadsReturnThenUploadsItAgainOnItsReceipt()
         Dim Period As String() = FreeMonth(Dealer)
         Using Boxes As New MessageBoxes With {.Answer = DialogResult.Yes}
             Using Menu As MenuPage = Open("D", Boxes, "TabPage2")
@@ -182,7 +182,7 @@ Public Class EReturnServiceTests
     End Sub
 
     <Fact>
-    Public Sub Job7_CscUploadsOnItsReceipt()
+    Public Sub CscUploadsOnItsReceipt()
         Using Boxes As New MessageBoxes With {.Answer = DialogResult.Yes}
             Using Menu As MenuPage = Open("C", Boxes, "TabPage3")
                 Menu.txtURcpt.Text = CscReceipt : Menu.txtVLEID.Text = "VLE0042" : Menu.txtRefNo.Text = "CSCREF7781"
@@ -196,7 +196,7 @@ Public Class EReturnServiceTests
     End Sub
 
     <Fact>
-    Public Sub Job8_DealerFilesZeroReturn()
+    Public Sub DealerFilesZeroReturn()
         Using Boxes As New MessageBoxes
             Using Menu As MenuPage = Open("D", Boxes, "TabPage4")
                 FillZeroReturn(Menu, Dealer2, Dealer2Pwd, FreeMonth(Dealer2))
@@ -207,7 +207,7 @@ Public Class EReturnServiceTests
     End Sub
 
     <Fact>
-    Public Sub Job9_DealerRegistersCertificateThenSignsZeroReturn()
+    Public Sub DealerRegistersCertificateThenSignsZeroReturn()
         Dim Period As String() = FreeMonth(Dealer)
         Assert.Equal("The digital certificate is not registered for TIN " & Dealer & ". Please register it first.",
             Service.ZeroReturnReceiptNo(ZeroForm(Dealer, Period, "250", "250"), Proof(DealerPwd, Dealer, Key), Key, "Form24ReturnMain", True, Guid.NewGuid().ToString("N").ToUpper(), "Someone", "01"))
@@ -242,7 +242,7 @@ Public Class EReturnServiceTests
     End Sub
 
     <Fact>
-    Public Sub Job10_FcPrintsTemporaryReceiptAndFilesZeroReturn()
+    Public Sub FcPrintsTemporaryReceiptAndFilesZeroReturn()
         Using Boxes As New MessageBoxes
             Using Menu As MenuPage = Open("F", Boxes, "TabPage7")
                 FillFcReceipt(Menu, FreeMonth(Dealer2))
@@ -274,7 +274,7 @@ Public Class EReturnServiceTests
     End Sub
 
     <Fact>
-    Public Sub Job11_FcUploadsOnTemporaryReceiptAndPrintsAcknowledgement()
+    Public Sub FcUploadsOnTemporaryReceiptAndPrintsAcknowledgement()
         Dim Period As String() = FreeMonth(Dealer2)
         Dim Receipt As String = FcReceipt(Dealer2, Dealer2Pan, Period)
         Dim Token As String = Service.FC_TemporaryReceiptReport(Receipt, Fc, Proof(FcPwd, Fc, Key), Key).Tables("Data").Rows(0)("temptokennumber").ToString()

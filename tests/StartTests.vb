@@ -1,5 +1,5 @@
 ''' <summary>
-''' The start job: the user type given on the command line leaves only that user's tabs.
+''' Start: the user type given on the command line leaves only that user's tabs.
 ''' </summary>
 Public Class StartTests
 
